@@ -149,6 +149,8 @@ Public Class frmLeaves
                     .DataSource = dsNames.Tables("Address")
                     .DisplayMember = "FullName"
                     .ValueMember = "EmpID"
+                    ' Binding selects the first name; clearing it lets choosing that name show it.
+                    .SelectedIndex = -1
                 End With
 
                 'Retrieve location data using function
@@ -236,6 +238,8 @@ Public Class frmLeaves
 
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         grpnavigation.Enabled = False
+        ' Begins the row's edit so that Cancel can undo it; Mono's binding does not always begin it.
+        If Not mybinder Is Nothing AndAlso mybinder.Count > 0 Then CType(mybinder.Current, DataRowView).BeginEdit()
 
         UnLockEm()
         cboNames.Enabled = False

@@ -94,13 +94,13 @@ Public Class PayrollCalc
     'properties filled in because nothing to check
     Public ReadOnly Property AvgeragePay() As Decimal
         Get
-            Return mdecAvgPay
+            Return Me.AvgPay()
         End Get
     End Property
 
     Public ReadOnly Property VacationLeft() As Integer
         Get
-            Return mintVacLeft
+            Return Me.VacLeft()
         End Get
     End Property
 

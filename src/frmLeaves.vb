@@ -322,17 +322,20 @@ Public Class frmLeaves
                         MessageBox.Show("You must indicate whether the leave was approved by a manager.", "Approved Leave", _
             MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                         txtApproved.Focus()
+                        Exit Sub
                     End If
                 Else
                     MessageBox.Show("You must enter a reason for the leave.", "Reason", _
             MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     txtReason.Focus()
+                    Exit Sub
                 End If
 
             Else
                 MessageBox.Show("You must enter a leave type.", "Leave Type", _
             MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 txtPaid.Focus()
+                Exit Sub
             End If
 
         Else
@@ -340,10 +343,11 @@ Public Class frmLeaves
             MessageBoxButtons.OK, MessageBoxIcon.Information, _
             MessageBoxDefaultButton.Button1)
             dtpDate.Focus()
+            Exit Sub
         End If
 
-        ' Runs after every branch above, including when a required field was empty. Save then
-        ' prompts whenever the data set has changes.
+        ' Skipped when a required field was empty, so the row stays open for the user to fill in.
+        ' Save then prompts whenever the data set has changes.
         LockEm()
         btnAdd.Enabled = True
         Save()

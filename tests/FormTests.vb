@@ -32,18 +32,19 @@ Public Class FormTests
 
     <Fact>
     Public Sub ChoosingAnEmployeeShowsItsLeaves()
-        Using frm = OpenLeaves("E101")
+        ' Samuel Brooks (E104) is the first name in the list.
+        Using frm = OpenLeaves("E104")
+            Assert.Equal("Fresno", Ctl(frm, "lblCity").Text)
+            Assert.Equal("No Records Available", Ctl(frm, "lblRecordCount").Text)
+
             Dim cboNames = CType(Ctl(frm, "cboNames"), ComboBox)
             Assert.Contains("Maria Lopez", cboNames.Items.Cast(Of Object).Select(AddressOf cboNames.GetItemText))
+            cboNames.SelectedValue = "E101"
             Assert.Equal("E101", Ctl(frm, "lblEmpID").Text)
             Assert.Equal("Springfield", Ctl(frm, "lblCity").Text)
             Assert.Equal("01/12/2026", Ctl(frm, "dtpDate").Text)
             Assert.Equal("Vacation", Ctl(frm, "txtReason").Text)
             Assert.Equal("1 of 3 Records", Ctl(frm, "lblRecordCount").Text)
-
-            cboNames.SelectedValue = "E103"
-            Assert.Equal("Dayton", Ctl(frm, "lblCity").Text)
-            Assert.Equal("No Records Available", Ctl(frm, "lblRecordCount").Text)
         End Using
     End Sub
 
@@ -109,8 +110,14 @@ Public Class FormTests
         Using frm = OpenLeaves("E101")
             Click(frm, "btnEdit")
             Type(frm, "txtApproved", "")
-            Assert.Equal("Approved Leave", Click(frm, "btnSave", "OK", "No")(0))
+            Assert.Equal({"Approved Leave"}, Click(frm, "btnSave", "OK", "No"))
             Assert.Equal("Yes", Query("SELECT Approved FROM Leaves WHERE LeaveID = @p0", CurrentLeave(frm)("LeaveID")))
+
+            ' The row stays open, so the user can fill the field in and save.
+            Assert.False(CType(Ctl(frm, "txtApproved"), TextBox).ReadOnly)
+            Type(frm, "txtApproved", "No")
+            Assert.Equal({"Save Changes?"}, Click(frm, "btnSave", "Yes"))
+            Assert.Equal("No", Query("SELECT Approved FROM Leaves WHERE LeaveID = @p0", CurrentLeave(frm)("LeaveID")))
         End Using
     End Sub
 

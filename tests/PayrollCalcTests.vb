@@ -6,6 +6,13 @@ Public Class PayrollCalcTests
         Dim calc As New PayrollCalc(12.5D, 15, 4)
         Assert.Equal(500D, calc.AvgeragePay)
         Assert.Equal(11, calc.VacationLeft)
+
+        ' The totals follow values set after construction, also through the empty constructor.
+        calc.HourlyRate = 20D
+        Assert.Equal(800D, calc.AvgeragePay)
+        Dim calcSet As New PayrollCalc With {.HourlyRate = 12.5D, .VacAllot = 15, .VacUsed = 4}
+        Assert.Equal(500D, calcSet.AvgeragePay)
+        Assert.Equal(11, calcSet.VacationLeft)
     End Sub
 
     <Theory>

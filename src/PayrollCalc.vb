@@ -6,10 +6,8 @@ Public Class PayrollCalc
     ''' Fixed 40-hour week that AvgPay multiplies by the rate, so a rate of 12.50 gives 500.00.
     ''' </summary>
     Private mdecAvgHours As Decimal = 40
-    Private mdecAvgPay As Decimal
     Private mintVacAllot As Integer
     Private mintVacUsed As Integer
-    Private mintVacLeft As Integer
 
     ' Constructors
     Public Sub New()
@@ -17,8 +15,7 @@ Public Class PayrollCalc
     End Sub
 
     ''' <summary>
-    ''' Assigns through the properties so the same range checks apply, and a bad value throws
-    ''' before any derived field is set.
+    ''' Assigns through the properties so the same range checks apply.
     ''' </summary>
     Public Sub New(ByVal decHourlyRate As Decimal, _
       ByVal intVacAllot As Integer, ByVal intVacUsed As Integer)
@@ -26,9 +23,6 @@ Public Class PayrollCalc
         Me.HourlyRate = decHourlyRate
         Me.VacAllot = intVacAllot
         Me.VacUsed = intVacUsed
-        'sets the values for the derived fields
-        mdecAvgPay = Me.AvgPay()
-        mintVacLeft = Me.VacLeft()
     End Sub
 
     ' Public Properties
